@@ -1,0 +1,3 @@
+<Assembly: AssemblyCompany(CompanyProfiles.CompanyProfiles.AssemblyCompany)>
+<Assembly: AssemblyCopyright(CompanyProfiles.CompanyProfiles.AssemblyCopyright)>
+<Assembly: AssemblyVersion(LANTAVIA.Libraries.CAssemblyInfo.DtmMasterVersion)>
