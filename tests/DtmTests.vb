@@ -16,7 +16,8 @@ Public Class DtmTests
         Assert.Equal({"About IKS DTM", "IKS DTM Version: " & version}, ShowAbout(dtm))
     End Sub
 
-    ' Calls AboutDialog and returns the caption and text of the box that it shows, which it closes.
+    ' Calls AboutDialog and returns the caption and text of the box that it shows, which it closes;
+    ' under Mono the box is a form in Application.OpenForms that keeps its text in msgbox_text.
     Private Shared Function ShowAbout(ByVal dtm As Object) As Object()
         Dim shown As Object() = Nothing
         Using timer As New Timer With {.Interval = 100}
