@@ -53,11 +53,10 @@ Public Class CDtmMain
         Dim VersionInfo As String = "IKS DTM Version: "
 
         ' Without a runtime context, only the bare prefix is shown.
-        If RTContext Is Nothing = False Then
-            Dim assembly As Version = System.Reflection.[Assembly].GetAssembly(Me.[GetType]()).GetName().Version
-            If assembly Is Nothing = False Then
-                Dim sVersion As String = [String].Format("{0}.{1}.{2}.{3}", assembly.Major, assembly.Minor, assembly.Build, assembly.Revision)
-                VersionInfo += sVersion
+        If RTContext IsNot Nothing Then
+            Dim assemblyVersion As Version = System.Reflection.Assembly.GetAssembly(Me.GetType()).GetName().Version
+            If assemblyVersion IsNot Nothing Then
+                VersionInfo += String.Format("{0}.{1}.{2}.{3}", assemblyVersion.Major, assemblyVersion.Minor, assemblyVersion.Build, assemblyVersion.Revision)
             Else
                 VersionInfo += "not yet accessible"
             End If
