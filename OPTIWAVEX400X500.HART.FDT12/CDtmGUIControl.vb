@@ -8,9 +8,9 @@ Imports IKS.DTM.FDT.Runtime
 ''' <summary>
 ''' The GUI control has to be inherited from CJaldetoActiveXInterface
 ''' </summary>
-''' <remarks>For this sample, the control is empty. To add any control code, open the form CDtmGUIControl1.vb in
+''' <remarks>For this sample, the control is empty. To add any control code, open the form CDtmGUIControl.vb in
 ''' design mode and use the Visual Studio development tools to add and design your controls. Implement your
-''' behaviour in the source code file CDtmGUIControl1.vb.</remarks>
+''' behaviour in the source code file CDtmGUIControl.vb.</remarks>
 <ComClass(CDtmGUIControl.ClassId, CDtmGUIControl.InterfaceId, CDtmGUIControl.EventsId), _
  System.Runtime.InteropServices.ProgId(CDtmGUIControl.ProgIdId)> _
 Public Class CDtmGUIControl
