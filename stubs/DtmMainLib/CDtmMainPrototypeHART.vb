@@ -5,14 +5,12 @@ Namespace Global.DtmMainLib.DtmMain
     Public Class CDtmMainPrototypeHART
 
         Private ReadOnly m_sInstallationPath As String
-        Private ReadOnly m_bOption As Boolean
 
         ' The runtime context that the frame hands the DTM; Nothing until it does.
         Public Property RTContext As Object
 
         Public Sub New(ByVal installationPath As String, ByVal bOption As Boolean)
             m_sInstallationPath = installationPath
-            m_bOption = bOption
         End Sub
 
         Public ReadOnly Property InstallationPath() As String
